@@ -60,7 +60,8 @@ Public Class Form1
             Label19.Visible = True
             ' The blink thread starts before the modal MessageBox, so it runs while the dialog is
             ' open.
-            Dim ts As New Threading.Thread(Sub() xptispsub())
+            Dim ts As New Threading.Thread(Sub() xptispsub()) With {.IsBackground = True}
+            xptips = True
             ts.Start()
             Dim result = MessageBox.Show("您的系统版本低于Windows NT 6.0(XP及以下),强烈不建议在此环境下运行本软件!" & vbNewLine & "Windows NT 6.0 以下系统执行效率过低可能影响本软件视觉效果及功能" & vbNewLine & "您可以访问Microsoft网站获取更多有关新版本操作系统的信息(注意:Microsoft Windows并不是一个免费软件)。" & vbNewLine & "您是否要访问Microsoft网站查看相关信息？", "警告", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             If result = DialogResult.Yes Then
@@ -429,7 +430,7 @@ Public Class Form1
     End Sub
 
     Private Sub Label19_MouseLeave(sender As Object, e As EventArgs) Handles Label19.MouseLeave
-        Dim ts As New Threading.Thread(Sub() xptispsub())
+        Dim ts As New Threading.Thread(Sub() xptispsub()) With {.IsBackground = True}
         ' This must be set before Start, or the loop sees False on its first check and exits.
         xptips = True
         ts.Start()
