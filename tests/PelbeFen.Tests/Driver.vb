@@ -27,8 +27,9 @@ Public MustInherit Class Driver
     End Function
 
     ''' <summary>
-    ''' Opens the form that My.Application opens, with the pointer off its controls, says No to the old-Windows warning where this
-    ''' kernel's version brings it up, and waits until the slide-down and the wobble are over.
+    ''' Opens the form that My.Application opens, with the pointer off its controls, says No to the
+    ''' old-Windows warning where this kernel's version brings it up, and waits until the slide-down
+    ''' and the wobble are over.
     ''' </summary>
     Protected Function Started() As Form1
         Dim application = Global.PelbeFen.My.MyProject.Application
