@@ -8,7 +8,7 @@ Public MustInherit Class Driver
     Implements IDisposable
 
     Protected ReadOnly StubLog As String = Path.GetTempFileName()
-    Private ReadOnly choiceBefore As Object = Registry.GetValue("HKEY_CURRENT_USER\software\tfs7.5", "callntdll", Nothing)
+    Private ReadOnly choiceBefore As Object = SavedChoice()
     Private ReadOnly forms As New List(Of Form1)
 
     Protected Sub New()
