@@ -416,7 +416,10 @@ Public Class Form1
         End If
     End Sub
     Private Sub Label19_Click(sender As Object, e As EventArgs) Handles Label19.Click
+        ' The warning takes the focus, and the form must not close under it.
+        RemoveHandler Deactivate, AddressOf Form1_Deactivate
         Dim result = MessageBox.Show("您的系统版本低于Windows NT 6.0(XP及以下),强烈不建议在此环境下运行本软件!" & vbNewLine & "Windows NT 6.0 以下系统执行效率过低可能影响本软件视觉效果及功能" & vbNewLine & "您可以访问Microsoft网站获取更多有关新版本操作系统的信息(注意:Microsoft Windows并不是一个免费软件)。" & vbNewLine & "您是否要访问Microsoft网站查看相关信息？", "警告", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+        AddHandler Deactivate, AddressOf Form1_Deactivate
         If result = DialogResult.Yes Then
             Process.Start("http://windows.microsoft.com/zh-CN/windows7/products/home")
             Me.Close()
@@ -515,7 +518,7 @@ Public Class Form1
         Label7.Enabled = False
         Label8.Enabled = False
         Label3.Enabled = False
-        ' Preselects the radio button that matches the choice this instance loaded at startup.
+        ' Preselects the radio button that matches the current choice.
         Select Case fastshutdown
             Case True
                 RadioButton1.Checked = True
@@ -544,9 +547,10 @@ Public Class Form1
 
     Private Sub Label2_Click_1(sender As Object, e As EventArgs) Handles Label2.Click
         Dim td As New Threading.Thread(Sub() newnormaldownthread())
+        fastshutdown = RadioButton1.Checked
         If RadioButton1.Checked Then
-            ' Writes "1" for the fast path and "0" for shutdown.exe. checkshutdownway reads this
-            ' value only when a form is constructed.
+            ' Writes "1" for the fast path and "0" for shutdown.exe. fastshutdown follows it at
+            ' once, and checkshutdownway reads it back when a form is constructed.
             My.Computer.Registry.CurrentUser.CreateSubKey("software\tfs7.5")
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\software\tfs7.5\", "callntdll", "1")
             Wup()
@@ -595,7 +599,7 @@ Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Losing focus always slides the form away and closes it.
+    ''' Losing focus slides the form away and closes it, except to the warning of Label19_Click.
     ''' </summary>
     Private Sub Form1_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         Wup()

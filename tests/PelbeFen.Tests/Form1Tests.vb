@@ -136,6 +136,11 @@ Public Class Form1Tests
         form.RadioButton2.Checked = True
         Raise(form.Label2, "Click")
         Assert.Equal("0", SavedChoice())
+        ' The same form follows the saved choice at once.
+        Raise(form.Label3, "Click")
+        Assert.True(form.RadioButton2.Checked)
+        Raise(form.PictureBox2, "Click")
+        Assert.Equal({"shutdown.exe -s -t 00"}, Reported(1))
     End Sub
 
     <Fact>
