@@ -7,6 +7,8 @@ Public Class Form1
     Dim Sheight As Short = Screen.PrimaryScreen.Bounds.Height
     Dim Swidth As Short = Screen.PrimaryScreen.Bounds.Width
     Dim fsinfo As String
+    ' Wdown holds this while it moves the form, so slides that quick clicks start take turns.
+    Dim slidelock As New Object
     ''' <summary>
     ''' This field initializer runs during construction, before Load, so the saved shutdown choice
     ''' is read once per form instance.
@@ -349,20 +351,22 @@ Public Class Form1
     ''' <summary>
     ''' First it drops in 4 px steps until Top is 0 or a little past it. Then it rises 1 px at a
     ''' time to a fifth of the screen height, and after 50 ms settles back to exactly 0. For
-    ''' example, with a height of 1080 it bounces up to -216. The last loop steps by 1, so the
-    ''' &lt;&gt; 0 test always ends.
+    ''' example, with a height of 1080 it bounces up to -216. The last loop steps by 1 and no
+    ''' other slide runs meanwhile, so the &lt;&gt; 0 test always ends.
     ''' </summary>
     Private Sub Wdown()
-        While Me.Top < 0
-            Me.Top += 4
-        End While
-        While Me.Top > -CInt(Sheight * 0.2)
-            Me.Top -= 1
-        End While
-        System.Threading.Thread.Sleep(50)
-        While Me.Top <> 0
-            Me.Top += 1
-        End While
+        SyncLock slidelock
+            While Me.Top < 0
+                Me.Top += 4
+            End While
+            While Me.Top > -CInt(Sheight * 0.2)
+                Me.Top -= 1
+            End While
+            System.Threading.Thread.Sleep(50)
+            While Me.Top <> 0
+                Me.Top += 1
+            End While
+        End SyncLock
 
     End Sub
 
