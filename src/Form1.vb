@@ -19,7 +19,7 @@ Public Class Form1
 
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
-        ' Wdown, panelmove and xptispsub move the form and recolour labels from worker threads.
+        ' Wdown, panelmove and xptipssub move the form and recolour labels from worker threads.
         ' This turns off the cross-thread check that would otherwise throw on those calls.
         CheckForIllegalCrossThreadCalls = False
         ' The form starts one screen height above the top edge, and Wdown slides it down to 0.
@@ -62,7 +62,7 @@ Public Class Form1
             Label19.Visible = True
             ' The blink thread starts before the modal MessageBox, so it runs while the dialog is
             ' open.
-            Dim ts As New Threading.Thread(Sub() xptispsub()) With {.IsBackground = True}
+            Dim ts As New Threading.Thread(Sub() xptipssub()) With {.IsBackground = True}
             xptips = True
             ts.Start()
             Dim result = MessageBox.Show("您的系统版本低于Windows NT 6.0(XP及以下),强烈不建议在此环境下运行本软件!" & vbNewLine & "Windows NT 6.0 以下系统执行效率过低可能影响本软件视觉效果及功能" & vbNewLine & "您可以访问Microsoft网站获取更多有关新版本操作系统的信息(注意:Microsoft Windows并不是一个免费软件)。" & vbNewLine & "您是否要访问Microsoft网站查看相关信息？", "警告", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
@@ -115,11 +115,11 @@ Public Class Form1
     End Sub
 
     Private Sub Label2_Click(sender As Object, e As EventArgs)
-        Wshutdonw()
+        Wshutdown()
     End Sub
 
     Private Sub Label3_Click(sender As Object, e As EventArgs)
-        Wrestar()
+        Wrestart()
 
     End Sub
 
@@ -143,7 +143,7 @@ Public Class Form1
         Shell(Environment.SystemDirectory & "\Shutdown.exe /h", AppWinStyle.Hide)
         Me.Close()
     End Sub
-    Private Sub Wshutdonw()
+    Private Sub Wshutdown()
         Dim th As New Threading.Thread(Sub() newnormaldownthread())
         Wup()
         Panel1.Visible = False
@@ -163,7 +163,7 @@ Public Class Form1
         Dim mythread As New Threading.Thread(AddressOf mypower)
         mythread.Start(False)
     End Sub
-    Private Sub Wrestar()
+    Private Sub Wrestart()
         Dim th As New Threading.Thread(Sub() newnormaldownthread())
         Wup()
         Panel1.Visible = False
@@ -409,9 +409,9 @@ Public Class Form1
     ''' A True argument passes 1 to NtShutdownSystem and False passes 2. Neither return value is
     ''' checked, so if either call fails the thread just ends and the status label keeps animating.
     ''' </summary>
-    Private Sub mypower(restar As Boolean)
+    Private Sub mypower(restart As Boolean)
         Dim i As Integer
-        If restar = True Then
+        If restart = True Then
             RtlAdjustPrivilege(19, 1, 0, i)
             NtShutdownSystem(1)
         Else
@@ -437,13 +437,13 @@ Public Class Form1
     End Sub
 
     Private Sub Label19_MouseLeave(sender As Object, e As EventArgs) Handles Label19.MouseLeave
-        Dim ts As New Threading.Thread(Sub() xptispsub()) With {.IsBackground = True}
+        Dim ts As New Threading.Thread(Sub() xptipssub()) With {.IsBackground = True}
         ' This must be set before Start, or the loop sees False on its first check and exits.
         xptips = True
         ts.Start()
     End Sub
 
-    Private Sub xptispsub()
+    Private Sub xptipssub()
         While True
             If xptips = False Then
                 Exit While
@@ -490,7 +490,7 @@ Public Class Form1
     ''' </summary>
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
         If fastshutdown Then
-            Wrestar()
+            Wrestart()
         Else
             Shell("shutdown.exe -r -t 00", 2)
         End If
@@ -498,7 +498,7 @@ Public Class Form1
 
     Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click
         If fastshutdown Then
-            Wshutdonw()
+            Wshutdown()
         Else
             Shell("shutdown.exe -s -t 00", 2)
         End If
