@@ -485,14 +485,13 @@ Public Class Form1
 
 
     ''' <summary>
-    ''' The fast path shows the status animation. The shutdown.exe path leaves the form as it is,
-    ''' and 2 is AppWinStyle.MinimizedFocus.
+    ''' The fast path shows the status animation. The shutdown.exe path leaves the form as it is.
     ''' </summary>
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
         If fastshutdown Then
             Wrestart()
         Else
-            Shell("shutdown.exe -r -t 00", 2)
+            Shell("shutdown.exe -r -t 00", AppWinStyle.MinimizedFocus)
         End If
     End Sub
 
@@ -500,7 +499,7 @@ Public Class Form1
         If fastshutdown Then
             Wshutdown()
         Else
-            Shell("shutdown.exe -s -t 00", 2)
+            Shell("shutdown.exe -s -t 00", AppWinStyle.MinimizedFocus)
         End If
     End Sub
 
